@@ -169,6 +169,8 @@ Public Class Main
             ' Style 1 shows OK and Cancel; only OK (1) exits.
             exitprog = MsgBox("Sleep Timer Will Stop", 1, "Exit?")
             If exitprog = 1 Then
+                ' Application.Exit raises OnClosing, which would ask again while the timer runs.
+                Timer1.Stop()
                 Application.Exit()
             End If
         Else
@@ -323,18 +325,19 @@ Public Class Main
         lblShutdownType.Text = rbtnAt.Text
         lblSyatemTime.Text = "System Time:"
         lblTimeTo.Text = formatTo2Digits(CType(nudHours1.Value, Integer)) & ":" & formatTo2Digits(CType(nudMin1.Value, Integer)) & ":" & formatTo2Digits(0)
-        ' cnd is the minute before the target, and a target minute of 0 maps to 59. Example: for
-        ' 14:30 the warning shows throughout 14:29, and at 14:29:45 it reports 60 - 45 = 15
-        ' seconds.
-        Dim cnd As Integer, warningTime As Integer
+        ' cnd and cndHour are the minute before the target: a target minute of 0 maps to 59 of the
+        ' hour before, so 0:00 is warned at 23:59. Example: for 14:30 the warning shows throughout
+        ' 14:29, and at 14:29:45 it reports 60 - 45 = 15 seconds.
+        Dim cnd As Integer, cndHour As Integer = CType(nudHours1.Value, Integer), warningTime As Integer
         If nudMin1.Value = 0 Then
             cnd = 59
+            cndHour = (cndHour + 23) Mod 24
         Else
             cnd = CType(nudMin1.Value - 1, Integer)
         End If
         ' Hour and minute are compared as strings, so the spinner value must print the same way as
         ' Now.Hour, e.g. "9" and not "09".
-        If Now.Hour.ToString = nudHours1.Value.ToString Then
+        If Now.Hour.ToString = cndHour.ToString Then
             If Now.Minute.ToString = cnd.ToString Then
                 warningTime = 60 - Now.Second
                 If Not PopHide Then

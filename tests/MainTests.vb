@@ -29,6 +29,17 @@ Public Class MainTests
         Raise(Notifier(form), "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, x, y, 0))
     End Sub
 
+    ''' <summary>
+    ''' Sets the local clock to hour:minute, keeping the real seconds, through a custom local time
+    ''' zone in Mono's cache; TimeZoneInfo.ClearCachedData restores it.
+    ''' </summary>
+    Private Shared Sub ClockAt(ByVal hour As Integer, ByVal minute As Integer)
+        Dim utc As Date = Date.UtcNow
+        Dim offset As Integer = ((hour * 60 + minute - utc.Hour * 60 - utc.Minute) Mod 1440 + 1440 + 720) Mod 1440 - 720
+        Dim cache As Object = GetType(TimeZoneInfo).GetField("s_cachedData", BindingFlags.NonPublic Or BindingFlags.Static).GetValue(Nothing)
+        cache.GetType().GetField("_localTimeZone", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(cache, TimeZoneInfo.CreateCustomTimeZone("Test", TimeSpan.FromMinutes(offset), "Test", "Test"))
+    End Sub
+
     ''' <summary>A shown Main with a function and a method picked and the time set.</summary>
     Private Shared Function Ready(ByVal functionIndex As Integer, ByVal useIn As Boolean, ByVal hours As Integer, ByVal mins As Integer) As Main
         Dim form As New Main
@@ -215,7 +226,20 @@ Public Class MainTests
                 End Using
             Next
             Assert.True(warned)
+            ' A target on the hour is warned in the last minute of the hour before.
+            If Date.UtcNow.Second > 55 Then Threading.Thread.Sleep(5000)
+            ClockAt(6, 59)
+            Using form As Main = Ready(2, False, 7, 0)
+                form.btnOk.PerformClick()
+                Tick(form)
+                Assert.True(Notifier(form).Visible)
+                Notifier(form).Hide()
+                ClockAt(7, 0)
+                Tick(form)
+                Assert.Contains("ExitWindows: ShutDown, force True", output.ToString)
+            End Using
         Finally
+            TimeZoneInfo.ClearCachedData()
             Console.SetOut(saved)
         End Try
     End Sub

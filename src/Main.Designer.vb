@@ -27,7 +27,7 @@ Partial Class Main
     Public WithEvents Label1 As System.Windows.Forms.Label
     Friend WithEvents lblShutdownType As System.Windows.Forms.Label
     Friend WithEvents lblTimeTo As System.Windows.Forms.Label
-    Friend WithEvents lblSyatemTime As System.Windows.Forms.Label
+    Friend WithEvents lblSystemTime As System.Windows.Forms.Label
     Friend WithEvents lblTime As System.Windows.Forms.Label
     Friend WithEvents Label3 As System.Windows.Forms.Label
     Friend WithEvents Label4 As System.Windows.Forms.Label
@@ -83,7 +83,7 @@ Partial Class Main
         Me.btnStop = New System.Windows.Forms.Button
         Me.lblShutdownType = New System.Windows.Forms.Label
         Me.lblTimeTo = New System.Windows.Forms.Label
-        Me.lblSyatemTime = New System.Windows.Forms.Label
+        Me.lblSystemTime = New System.Windows.Forms.Label
         Me.lblTime = New System.Windows.Forms.Label
         Me.Label6 = New System.Windows.Forms.Label
         Me.Label7 = New System.Windows.Forms.Label
@@ -387,16 +387,16 @@ Partial Class Main
         Me.lblTimeTo.TabIndex = 6
         Me.lblTimeTo.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
-        'lblSyatemTime
+        'lblSystemTime
         '
-        Me.lblSyatemTime.ContextMenu = Me.ContextMenu1
-        Me.lblSyatemTime.FlatStyle = System.Windows.Forms.FlatStyle.System
-        Me.lblSyatemTime.Font = New System.Drawing.Font("Comic Sans MS", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lblSyatemTime.Location = New System.Drawing.Point(8, 264)
-        Me.lblSyatemTime.Name = "lblSyatemTime"
-        Me.lblSyatemTime.Size = New System.Drawing.Size(80, 16)
-        Me.lblSyatemTime.TabIndex = 3
-        Me.lblSyatemTime.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.lblSystemTime.ContextMenu = Me.ContextMenu1
+        Me.lblSystemTime.FlatStyle = System.Windows.Forms.FlatStyle.System
+        Me.lblSystemTime.Font = New System.Drawing.Font("Comic Sans MS", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblSystemTime.Location = New System.Drawing.Point(8, 264)
+        Me.lblSystemTime.Name = "lblSystemTime"
+        Me.lblSystemTime.Size = New System.Drawing.Size(80, 16)
+        Me.lblSystemTime.TabIndex = 3
+        Me.lblSystemTime.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'lblTime
         '
@@ -464,7 +464,7 @@ Partial Class Main
         Me.Controls.Add(Me.PictureBox1)
         Me.Controls.Add(Me.Label1)
         Me.Controls.Add(Me.cbSelect)
-        Me.Controls.Add(Me.lblSyatemTime)
+        Me.Controls.Add(Me.lblSystemTime)
         Me.Controls.Add(Me.lblTimeTo)
         Me.Controls.Add(Me.lblShutdownType)
         Me.Controls.Add(Me.lblTime)

@@ -38,7 +38,7 @@ Public Class Main
         Start()
     End Sub
 
-    Private Sub btnstop_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnStop.Click
+    Private Sub btnStop_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnStop.Click
         StopIt()
     End Sub
 
@@ -256,7 +256,7 @@ Public Class Main
     Dim Notify As Boolean = False, PopHide As Boolean = False
     Dim hours As Integer, mins As Integer, seconds As Integer, setHours As Integer, setMins As Integer, warningTime As Integer
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
-        lblSyatemTime.Text = "System Time:"
+        lblSystemTime.Text = "System Time:"
         ' The Day/Month/Year order matches the "D / M / Y" caption in Label7.
         lblTime.Text = Now.Day.ToString & "/" & Now.Month.ToString & "/" & Now.Year.ToString & " " & formatTo2Digits(Now.Hour) _
         & ":" & formatTo2Digits(Now.Minute) & ":" & formatTo2Digits(Now.Second)
@@ -282,7 +282,7 @@ Public Class Main
     End Sub
     Private Sub ShutdownIn()
         lblShutdownType.Text = rbtnIn.Text
-        lblSyatemTime.Text = "System Time:"
+        lblSystemTime.Text = "System Time:"
         Dim counter As Integer
         ' Borrowing keeps the count valid on each tick. An hour becomes 60 minutes when minutes
         ' and seconds are both 0, then a minute becomes 60 seconds, then one second is taken.
@@ -323,7 +323,7 @@ Public Class Main
     End Sub
     Private Sub ShutdownAt()
         lblShutdownType.Text = rbtnAt.Text
-        lblSyatemTime.Text = "System Time:"
+        lblSystemTime.Text = "System Time:"
         lblTimeTo.Text = formatTo2Digits(CType(nudHours1.Value, Integer)) & ":" & formatTo2Digits(CType(nudMin1.Value, Integer)) & ":" & formatTo2Digits(0)
         ' cnd and cndHour are the minute before the target: a target minute of 0 maps to 59 of the
         ' hour before, so 0:00 is warned at 23:59. Example: for 14:30 the warning shows throughout
@@ -381,7 +381,7 @@ Public Class Main
         cbSelect.Enabled = False
         lblTime.Visible = True
         lblTimeTo.Visible = True
-        lblSyatemTime.Visible = True
+        lblSystemTime.Visible = True
         lblShutdownType.Visible = True
         setHours = CType(nudHours1.Value, Integer)
         setMins = CType(nudMin1.Value, Integer)
@@ -427,7 +427,7 @@ Public Class Main
             nudMin1.Value = 0
             lblTimeTo.Visible = False
             lblShutdownType.Visible = False
-            lblSyatemTime.Visible = False
+            lblSystemTime.Visible = False
             lblTime.Visible = False
             btnOk.Enabled = True
             btnOk.Visible = True

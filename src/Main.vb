@@ -66,7 +66,7 @@ Public Class Main
         nudHours1.Maximum = CType(24, Decimal)
         nudHours1.Value = 0
         nudMin1.Value = 0
-        If Nate = 0 Then
+        If timeChanged = 0 Then
             btnOk.Enabled = True
             ToolTip1.SetToolTip(btnOk, "Starts the Sleep Timer")
             mnu1.Visible = True
@@ -79,7 +79,7 @@ Public Class Main
     Private Sub rbtnIn_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbtnIn.CheckedChanged
         nudHours1.Maximum = CType(100, Decimal)
         Label8.Visible = False
-        If Nate = 0 Then
+        If timeChanged = 0 Then
             btnOk.Enabled = True
             ToolTip1.SetToolTip(btnOk, "Starts the Sleep Timer")
             mnu1.Visible = True
@@ -90,7 +90,7 @@ Public Class Main
     End Sub
 #End Region
 
-    Dim Nate As Integer = 0
+    Dim timeChanged As Integer = 0
     ''' <summary>
     ''' nudHours1 has a Minimum of -1 and a Maximum one past the highest hour, so both ends act as
     ''' sentinels. While idle, reaching the maximum wraps to 0, and reaching -1 wraps to the maximum
@@ -118,10 +118,10 @@ Public Class Main
                 nudMin1.Value = CType(nudMin1.Minimum + 1, Decimal)
             End If
         End If
-        ' Nate becomes 1 on the first spinner change, and nothing here resets it. After that, the
-        ' radio handlers no longer re-enable Start and the spinners.
-        If Nate = 0 Then
-            Nate = 1
+        ' timeChanged becomes 1 on the first spinner change, and nothing here resets it. After that,
+        ' the radio handlers no longer re-enable Start and the spinners.
+        If timeChanged = 0 Then
+            timeChanged = 1
         End If
     End Sub
     ''' <summary>
@@ -150,8 +150,8 @@ Public Class Main
             End If
         End If
 
-        If Nate = 0 Then
-            Nate = 1
+        If timeChanged = 0 Then
+            timeChanged = 1
         End If
     End Sub
 

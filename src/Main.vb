@@ -165,18 +165,13 @@ Public Class Main
 
     Private Sub mnu3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnu3.Click
         If Timer1.Enabled = True Then
-            Dim exitprog As Integer
-            ' Style 1 shows OK and Cancel; only OK (1) exits.
-            exitprog = MsgBox("Sleep Timer Will Stop", 1, "Exit?")
-            If exitprog = 1 Then
+            If MsgBox("Sleep Timer Will Stop", MsgBoxStyle.OKCancel, "Exit?") = MsgBoxResult.Ok Then
                 ' Application.Exit raises OnClosing, which would ask again while the timer runs.
                 Timer1.Stop()
                 Application.Exit()
             End If
         Else
-            Dim exitprog As Integer
-            exitprog = MsgBox("Are You Sure You Want to Exit?", 1, "Exit?")
-            If exitprog = 1 Then
+            If MsgBox("Are You Sure You Want to Exit?", MsgBoxStyle.OKCancel, "Exit?") = MsgBoxResult.Ok Then
                 Application.Exit()
             End If
         End If
@@ -412,9 +407,7 @@ Public Class Main
 
     End Sub
     Private Sub StopIt()
-        Dim r As Integer
-        r = MsgBox("Sleep Timer Will Stop", 1, "Stop?")
-        If r = 1 Then
+        If MsgBox("Sleep Timer Will Stop", MsgBoxStyle.OKCancel, "Stop?") = MsgBoxResult.Ok Then
             Timer1.Stop()
             NotifyIcon1.Text = "PC Sleep"
             Me.Text = "PC Sleep 2.0"
@@ -509,14 +502,11 @@ Public Class Main
 
     End Sub
     ''' <summary>
-    ''' MsgBox style 1 is OK/Cancel. A result of 2 (Cancel) keeps the form open, and the question is
-    ''' asked only while the timer runs.
+    ''' Cancel keeps the form open, and the question is asked only while the timer runs.
     ''' </summary>
     Protected Overrides Sub OnClosing(ByVal e As System.ComponentModel.CancelEventArgs)
         If Timer1.Enabled = True Then
-            Dim exitprog As Integer
-            exitprog = MsgBox("Sleep Timer Will Stop", 1, "Exit?")
-            If exitprog = 2 Then
+            If MsgBox("Sleep Timer Will Stop", MsgBoxStyle.OKCancel, "Exit?") = MsgBoxResult.Cancel Then
                 e.Cancel = True
             End If
         End If

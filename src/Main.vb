@@ -63,7 +63,7 @@ Public Class Main
         Label8.Visible = True
         ' At mode uses clock hours, so the sentinel maximum of 24 gives a range of 0 to 23. In
         ' mode uses 100 for delays of up to 99 hours.
-        nudHours1.Maximum = CType(24, Decimal)
+        nudHours1.Maximum = 24
         nudHours1.Value = 0
         nudMin1.Value = 0
         If timeChanged = 0 Then
@@ -77,7 +77,7 @@ Public Class Main
     End Sub
 
     Private Sub rbtnIn_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbtnIn.CheckedChanged
-        nudHours1.Maximum = CType(100, Decimal)
+        nudHours1.Maximum = 100
         Label8.Visible = False
         If timeChanged = 0 Then
             btnOk.Enabled = True
@@ -100,22 +100,22 @@ Public Class Main
         If Timer1.Enabled = False Then
             If nudHours1.Value = nudHours1.Maximum Then
                 nudHours1.UpButton()
-                nudHours1.Value = CType(nudHours1.Minimum + 1, Decimal)
+                nudHours1.Value = nudHours1.Minimum + 1
             End If
             If nudHours1.Value = nudHours1.Minimum Then
                 nudHours1.DownButton()
-                nudHours1.Value = CType(nudHours1.Maximum - 1, Decimal)
+                nudHours1.Value = nudHours1.Maximum - 1
             End If
         Else
             If nudHours1.Value = nudHours1.Maximum Then
                 nudHours1.UpButton()
-                nudMin1.Value = CType(nudMin1.Maximum - 1, Decimal)
-                nudHours1.Value = CType(nudHours1.Maximum - 1, Decimal)
+                nudMin1.Value = nudMin1.Maximum - 1
+                nudHours1.Value = nudHours1.Maximum - 1
             End If
             If nudHours1.Value = nudHours1.Minimum Then
                 nudHours1.DownButton()
-                nudHours1.Value = CType(nudHours1.Minimum + 1, Decimal)
-                nudMin1.Value = CType(nudMin1.Minimum + 1, Decimal)
+                nudHours1.Value = nudHours1.Minimum + 1
+                nudMin1.Value = nudMin1.Minimum + 1
             End If
         End If
         ' timeChanged becomes 1 on the first spinner change, and nothing here resets it. After that,
@@ -133,20 +133,20 @@ Public Class Main
         If Timer1.Enabled = False Then
             If nudMin1.Value = nudMin1.Maximum Then
                 nudMin1.UpButton()
-                nudMin1.Value = CType(nudMin1.Minimum + 1, Decimal)
+                nudMin1.Value = nudMin1.Minimum + 1
             End If
             If nudMin1.Value = nudMin1.Minimum Then
                 nudMin1.DownButton()
-                nudMin1.Value = CType(nudMin1.Maximum - 1, Decimal)
+                nudMin1.Value = nudMin1.Maximum - 1
             End If
         Else
             If nudMin1.Value = nudMin1.Maximum Then
                 nudMin1.UpButton()
-                nudMin1.Value = CType(nudMin1.Maximum - 1, Decimal)
+                nudMin1.Value = nudMin1.Maximum - 1
             End If
             If nudMin1.Value = nudMin1.Minimum Then
                 nudMin1.DownButton()
-                nudMin1.Value = CType(nudMin1.Minimum + 1, Decimal)
+                nudMin1.Value = nudMin1.Minimum + 1
             End If
         End If
 
@@ -249,7 +249,7 @@ Public Class Main
     End Sub
 #End Region
     Dim Notify As Boolean = False, PopHide As Boolean = False
-    Dim hours As Integer, mins As Integer, seconds As Integer, setHours As Integer, setMins As Integer, warningTime As Integer
+    Dim hours As Integer, mins As Integer, seconds As Integer, setHours As Integer, setMins As Integer
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
         lblSystemTime.Text = "System Time:"
         ' The Day/Month/Year order matches the "D / M / Y" caption in Label7.
@@ -278,7 +278,6 @@ Public Class Main
     Private Sub ShutdownIn()
         lblShutdownType.Text = rbtnIn.Text
         lblSystemTime.Text = "System Time:"
-        Dim counter As Integer
         ' Borrowing keeps the count valid on each tick. An hour becomes 60 minutes when minutes
         ' and seconds are both 0, then a minute becomes 60 seconds, then one second is taken.
         ' Example: 1:00:00 becomes 0:60:00, then 0:59:60, and shows 00:59:59.
@@ -302,9 +301,8 @@ Public Class Main
         ' until the user closes it.
         If hours = 0 AndAlso mins = 0 Then
             If seconds < 60 Then
-                counter = seconds
                 If Not PopHide Then
-                    showPopup(cbSelect.Text, counter)
+                    showPopup(cbSelect.Text, seconds)
                 End If
                 If Notify = False Then
                     Notify = True
@@ -356,11 +354,8 @@ Public Class Main
     ''' through unchanged.
     ''' </summary>
     Private Function formatTo2Digits(ByVal Val As Integer) As String
-        Dim Temp As String, Size As Integer
-        Size = Val.ToString.Length
-        If Size = 1 Then
-            Temp = "0" & Val.ToString
-            Return Temp.ToString
+        If Val.ToString.Length = 1 Then
+            Return "0" & Val.ToString
         Else
             Return Val.ToString
         End If
@@ -493,9 +488,8 @@ Public Class Main
         ' TopMost is turned off while the modal help is open. Afterwards it is restored only if
         ' Always on Top is checked.
         TopMost = False
-        Dim HlpFrm As Object
-        HlpFrm = New Help
-        HlpFrm.Showdialog()
+        Dim HlpFrm As New Help
+        HlpFrm.ShowDialog()
         If mnu5.Checked Then
             TopMost = True
         End If

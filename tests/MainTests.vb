@@ -1,7 +1,7 @@
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
 ''' <summary>
-''' One test a job of the program, driving Main and Help as the program joins them. Clicks, ticks
+''' Tests of what the program does, driving Main and Help as the program joins them. Clicks, ticks
 ''' and double clicks are raised through the controls' own On... methods; the message boxes and
 ''' the Help window are answered by a timer started before the step that opens them.
 ''' </summary>
@@ -92,7 +92,7 @@ Public Class MainTests
     End Function
 
     <Fact>
-    Public Sub Job01_StartOpensTheMainWindowWithItsArtTrayIconAndNotifier()
+    Public Sub StartOpensTheMainWindowWithItsArtTrayIconAndNotifier()
         Dim seen As String = Nothing
         Dim closer As New Timer With {.Interval = 200}
         AddHandler closer.Tick, Sub()
@@ -109,7 +109,7 @@ Public Class MainTests
     End Sub
 
     <Fact>
-    Public Sub Job02_PickingAFunctionOffersTheExecutionMethods()
+    Public Sub PickingAFunctionOffersTheExecutionMethods()
         Using form As New Main
             form.Show()
             Assert.False(form.GroupBox1.Enabled)
@@ -124,7 +124,7 @@ Public Class MainTests
     End Sub
 
     <Fact>
-    Public Sub Job03_PickingAMethodEnablesStartAndSetsTheHourRange()
+    Public Sub PickingAMethodEnablesStartAndSetsTheHourRange()
         Using form As New Main
             form.Show()
             form.cbSelect.SelectedIndex = 0
@@ -142,7 +142,7 @@ Public Class MainTests
     End Sub
 
     <Fact>
-    Public Sub Job04_IdleSpinnersWrapAtBothEnds()
+    Public Sub IdleSpinnersWrapAtBothEnds()
         Using form As Main = Ready(0, False, 23, 59)
             form.nudHours1.UpButton()
             Assert.Equal(0D, form.nudHours1.Value)
@@ -162,7 +162,7 @@ Public Class MainTests
     End Sub
 
     <Fact>
-    Public Sub Job05_StartShowsTheRunningState()
+    Public Sub StartShowsTheRunningState()
         Using form As Main = Ready(2, True, 0, 5)
             form.btnOk.PerformClick()
             Assert.True(form.Timer1.Enabled)
@@ -179,7 +179,7 @@ Public Class MainTests
     End Sub
 
     <Fact>
-    Public Sub Job06_CountDownBorrowsAndWarnsOnEveryTickOfTheLastMinute()
+    Public Sub CountDownBorrowsAndWarnsOnEveryTickOfTheLastMinute()
         Using form As Main = Ready(2, True, 1, 0)
             form.mnu1.PerformClick()
             Tick(form)
@@ -200,7 +200,7 @@ Public Class MainTests
     End Sub
 
     <Fact>
-    Public Sub Job07_AtModeWarnsTheMinuteBeforeAndActsInTheTargetMinute()
+    Public Sub AtModeWarnsTheMinuteBeforeAndActsInTheTargetMinute()
         Dim output As New StringWriter, saved As TextWriter = Console.Out
         Console.SetOut(output)
         Try
@@ -250,7 +250,7 @@ Public Class MainTests
     <InlineData(2, "ShutDown")>
     <InlineData(3, "Suspend")>
     <InlineData(4, "Hibernate")>
-    Public Sub Job08_ZeroTimerRequestsTheChosenActionAfterThirtySeconds(ByVal functionIndex As Integer, ByVal action As String)
+    Public Sub ZeroTimerRequestsTheChosenActionAfterThirtySeconds(ByVal functionIndex As Integer, ByVal action As String)
         Dim output As New StringWriter, saved As TextWriter = Console.Out
         Console.SetOut(output)
         Try
@@ -270,7 +270,7 @@ Public Class MainTests
     End Sub
 
     <Fact>
-    Public Sub Job09_StopAsksAndOnlyOkReturnsToIdle()
+    Public Sub StopAsksAndOnlyOkReturnsToIdle()
         Using form As Main = Ready(2, True, 0, 1)
             form.btnOk.PerformClick()
             Using answers As New Answers(Press(DialogResult.Cancel), Press(DialogResult.OK))
@@ -298,7 +298,7 @@ Public Class MainTests
     End Sub
 
     <Fact>
-    Public Sub Job10_ClosedPopupStaysHiddenUntilTheNextStartAndClicksFollowTheirFlags()
+    Public Sub ClosedPopupStaysHiddenUntilTheNextStartAndClicksFollowTheirFlags()
         Using form As Main = Ready(2, True, 0, 1)
             form.btnOk.PerformClick()
             Tick(form)
@@ -323,7 +323,7 @@ Public Class MainTests
     End Sub
 
     <Fact>
-    Public Sub Job11_HideAndShow()
+    Public Sub HideAndShow()
         Using form As New Main
             form.Show()
             form.btnHide.PerformClick()
@@ -343,7 +343,7 @@ Public Class MainTests
     End Sub
 
     <Fact>
-    Public Sub Job12_AlwaysOnTopAndToolTipsFlipWithTheirCheckMarks()
+    Public Sub AlwaysOnTopAndToolTipsFlipWithTheirCheckMarks()
         Using form As New Main
             form.Show()
             form.mnu5.PerformClick()
@@ -358,7 +358,7 @@ Public Class MainTests
     End Sub
 
     <Fact>
-    Public Sub Job13_HelpShowsEachTopicAndRestoresTopMostOnlyWhenChecked()
+    Public Sub HelpShowsEachTopicAndRestoresTopMostOnlyWhenChecked()
         Dim seen As New List(Of String)
         Dim browse As Action(Of Form) =
             Sub(f)
@@ -397,7 +397,7 @@ Public Class MainTests
     End Sub
 
     <Fact>
-    Public Sub Job14_ExitAndCloseAskAndOnlyOkEnds()
+    Public Sub ExitAndCloseAskAndOnlyOkEnds()
         Using form As New Main
             form.Show()
             Using answers As New Answers(Press(DialogResult.Cancel))
